@@ -117,7 +117,7 @@ Module DefaultMain
         ' Begin Writing to txt file
         Dim DataContent As String = "BEGIN REPORT" + CommonTasks.rsvNL(1) + "." + CommonTasks.rsvNL(1) + "."
 
-        DataContent = DataContent + CommonTasks.WriteCounters() ' Write out Counters
+        DataContent = DataContent + PickOption.WriteCounters() ' Write out Counters
 
         DataContent = DataContent + "." + CommonTasks.rsvNL(1) + "." + CommonTasks.rsvNL(1) + "END REPORT"
 

@@ -132,6 +132,7 @@ Module PickOption
     ''' RecordIndex must lie between 1 and UBound.
     ''' </summary>
     Public Sub DeleteRecord(ByVal RecordIndex As Double)
+        Counter.DeleteRecord += 1
         If RecordIndex = PKO_DIAG.UBound Then
             PKOD(CInt(RecordIndex)).Name = String.Empty
             PKOD(CInt(RecordIndex)).IndCount = String.Empty

@@ -294,6 +294,7 @@ Pick_Option:
         For intCount = 1 To CInt(PickOption.PKO_DIAG.UBound)
 
             lstOptions.Items.Add(PickOption.PKOD(intCount).Name)
+            strTemp = String.Empty
 
             If IsNumeric(PickOption.PKOD(intCount).Percentage) = YES Then
                 strTemp = " (" & PickOption.PKOD(intCount).Percentage & "%)"

@@ -44,4 +44,15 @@ Public Class FileTests
         Assert.Equal(0.0, PickOption.PKO_DIAG.UBound)
     End Sub
 
+    <Fact>
+    Public Sub Load_ShowsEachRecordsOwnWeight_AndNoneWhereItHasNone()
+        File.WriteAllText(PikFile, "Beach|Beach|3|||Park|Park|||")
+        SaveSetting("Jalveto", "JHStatusCount", "SaveFileLocation", PikFile)
+        Using Window = OpenMainWindow()
+            Answered(AddressOf Window.mnuLoad.PerformClick)
+
+            Assert.Equal({"Beach (3 indv)", "Park"}, Items(Window.lstWOptions))
+        End Using
+    End Sub
+
 End Class

@@ -37,6 +37,21 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub TheReport_CountsEachDeletedOption()
+        Using Window = OpenMainWindow()
+            AddOptions(Window, "Beach", "Park", "Zoo")
+            For Each Name As String In {"Beach", "Park"}
+                Window.lstOptions.SelectedItem = Name
+                Window.cmdDelete.PerformClick()
+            Next
+        End Using
+        LoadProgramData()
+        WriteProcedureCounters()
+
+        Assert.Contains("DeleteRecord.............. 2" & vbCrLf, File.ReadAllText(PROGRAM.File_ProcedureCounter))
+    End Sub
+
+    <Fact>
     Public Sub HelpAbout_ShowsTheAboutBox()
         Using Window = OpenMainWindow()
             Assert.Equal({"About JaPicker"}, Answered(AddressOf Window.mnuAbout.PerformClick))

@@ -61,10 +61,7 @@ Module CommonTasks
     ''' <summary>
     ''' Setting the text starts the walk again at its first field.
     ''' </summary>
-    Public Property Sequential_Get_Field_String() As String
-        Get
-            Sequential_Get_Field_String = SequentialText
-        End Get
+    Public WriteOnly Property Sequential_Get_Field_String() As String
         Set(ByVal Value As String)
             SequentialText = Value
             SequentialPosition = 0
@@ -72,10 +69,9 @@ Module CommonTasks
     End Property
 
     ''' <summary>
-    ''' Each read gives the next field of Sequential_Get_Field_String; past the last field, no text.
+    ''' Each read gives the next field of Sequential_Get_Field_String.
     ''' </summary>
     Public Function Sequential_Get_Field() As String
-        If SequentialPosition > SequentialText.Length Then Return String.Empty
         Dim EndPosition As Integer = SequentialText.IndexOf(REC_DIV, SequentialPosition, StringComparison.Ordinal)
         If EndPosition = -1 Then EndPosition = SequentialText.Length
         Sequential_Get_Field = SequentialText.Substring(SequentialPosition, EndPosition - SequentialPosition)

@@ -538,15 +538,15 @@ Pick_Option:
 
         End If
 
-        Dim TotalPct As Integer, TotalInd As Integer, TotalPctValue As Integer
+        Dim TotalPct As Integer, TotalInd As Integer, TotalPctValue As Double
 
         'Check that the percentages total 100
         If bolPct = YES Then
 
             For intCount = 1 To CInt(PickOption.PKO_DIAG.UBound)
                 ' The running total is rounded after each addition. For 50.4 then 49.6, this gives
-                ' 50, then CInt(99.6) = 100, which passes the check.
-                TotalPct = CInt(TotalPct + CDbl(PickOption.PKOD(intCount).Percentage))
+                ' 50, then CInt(99.6) = 100, which passes the check. A blank percentage adds nothing.
+                If IsNumeric(PickOption.PKOD(intCount).Percentage) Then TotalPct = CInt(TotalPct + CDbl(PickOption.PKOD(intCount).Percentage))
             Next
 
             If TotalPct <> 100 Then
@@ -559,14 +559,14 @@ Pick_Option:
         If bolInd = YES Then
 
             For intCount = 1 To CInt(PickOption.PKO_DIAG.UBound)
-                TotalInd = CInt(TotalInd + CDbl(PickOption.PKOD(intCount).IndCount))
+                If IsNumeric(PickOption.PKOD(intCount).IndCount) Then TotalInd = CInt(TotalInd + CDbl(PickOption.PKOD(intCount).IndCount))
             Next
 
             For intCount = 1 To CInt(PickOption.PKO_DIAG.UBound)
                 ' Counts are rewritten as percentages of the total head count, so the code below
                 ' only deals in percentages. Counts 3 and 1 become 75 and 25. This overwrites the
-                ' stored Percentage of every record.
-                PickOption.PKOD(intCount).Percentage = CStr((CDbl(PickOption.PKOD(intCount).IndCount) / TotalInd) * 100)
+                ' stored Percentage of every record that has a count.
+                If IsNumeric(PickOption.PKOD(intCount).IndCount) Then PickOption.PKOD(intCount).Percentage = CStr((CDbl(PickOption.PKOD(intCount).IndCount) / TotalInd) * 100)
             Next
 
         End If
@@ -581,10 +581,10 @@ Pick_Option:
 
         For intCount = 1 To CInt(PickOption.PKO_DIAG.UBound)
 
-            ' The total is rounded to a whole number after each addition. With a percentage of
-            ' 33.335, the value 3333.5 is added to the running total before rounding.
-            TotalPctValue = CInt(TotalPctValue + (CDbl(PickOption.PKOD(intCount).Percentage) / 100) * 10000)
-            Range(intCount) = TotalPctValue
+            ' Each threshold is the running total rounded to a whole number, so three shares of
+            ' 33.33...% end at 10000. A blank percentage gives its option an empty range.
+            If IsNumeric(PickOption.PKOD(intCount).Percentage) Then TotalPctValue = TotalPctValue + (CDbl(PickOption.PKOD(intCount).Percentage) / 100) * 10000
+            Range(intCount) = CInt(TotalPctValue)
             OPTD(intCount).Item = PickOption.PKOD(intCount).Name
 
         Next

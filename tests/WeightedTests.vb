@@ -58,6 +58,27 @@ Public Class WeightedTests
     End Sub
 
     <Fact>
+    Public Sub Decide_NeverDrawsAnOptionSavedWithoutAWeight_WithPercentagesOrCounts()
+        Using Window = OpenMainWindow()
+            AddOptions(Window, "Beach", "Park", "Zoo")
+            Weigh(Window, "Beach", "60", "")
+            Weigh(Window, "Park", "40", "")
+            Weigh(Window, "Zoo", "", "")
+            Window.tmrWDecide.Interval = 1
+            Window.cmdWDecide.PerformClick()
+            WaitWhile(Function() Window.tmrWDecide.Enabled)
+            Assert.Contains(Items(Window.lstWOptions), Function(Row) Row.StartsWith("Zoo -> 0 out of "))
+
+            Window.cmdWClearAll.PerformClick()
+            Weigh(Window, "Beach", "", "3")
+            Weigh(Window, "Park", "", "1")
+            Window.cmdWDecide.PerformClick()
+            WaitWhile(Function() Window.tmrWDecide.Enabled)
+            Assert.Contains(Items(Window.lstWOptions), Function(Row) Row.StartsWith("Zoo -> 0 out of "))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Decide_RefusesMixedWeights_PercentagesNotTotalling100_AndNoWeights()
         Using Window = OpenMainWindow()
             AddOptions(Window, "Beach", "Park", "Zoo")

@@ -212,10 +212,10 @@ Pick_Option:
 
             Dim intCount As Integer
 
-            ' OPTD still holds the names from the last run, 1-based. This rebuilds the list
-            ' without the " -> count" suffix. It is skipped until a run has happened.
-            For intCount = 0 To OPT_DIAG_UBound - 1
-                lstOptions.Items.Add(OPTD(intCount + 1).Item)
+            ' PKOD holds the options as they stand, 1-based. This rebuilds the list without the
+            ' " -> count" suffix. It is skipped until a run has happened.
+            For intCount = 1 To CInt(PickOption.PKO_DIAG.UBound)
+                lstOptions.Items.Add(PickOption.PKOD(intCount).Name)
             Next
 
             ProgressBar.Visible = False

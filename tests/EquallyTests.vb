@@ -69,6 +69,13 @@ Public Class EquallyTests
             Window.cmdClear.PerformClick()
             Assert.Equal({"Beach", "Park", "Zoo"}, Items(Window.lstOptions))
             Assert.True(Window.cmdAdd.Enabled)
+
+            ' A later Clear shows the options as they stand, not those of the run.
+            AddOptions(Window, "Aquarium")
+            Window.lstOptions.SelectedItem = "Park"
+            Window.cmdDelete.PerformClick()
+            Window.cmdClear.PerformClick()
+            Assert.Equal({"Aquarium", "Beach", "Zoo"}, Items(Window.lstOptions))
         End Using
     End Sub
 

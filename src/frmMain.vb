@@ -282,7 +282,7 @@ Pick_Option:
         Dim intCount As Integer
 
         OpenFileDialog.FileName = GetSetting("Jalveto", "JHStatusCount", "SaveFileLocation", "")
-        Call OpenFileDialog.ShowDialog()
+        If OpenFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         If String_IsEmpty(OpenFileDialog.FileName) = True Then Exit Sub
         PickOption.PKO_DIAG.File_01 = OpenFileDialog.FileName
@@ -317,7 +317,7 @@ Pick_Option:
         Const YES As Boolean = True, NO As Boolean = False
 
         SaveFileDialog.FileName = GetSetting("Jalveto", "JHStatusCount", "SaveFileLocation", "")
-        Call SaveFileDialog.ShowDialog()
+        If SaveFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         If String_IsEmpty(SaveFileDialog.FileName) = True Then Exit Sub
         PickOption.PKO_DIAG.File_01 = SaveFileDialog.FileName

@@ -55,4 +55,19 @@ Public Class FileTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SaveAndLoad_LeaveTheFileAndTheListsAsTheyAreWhenTheirDialogIsCancelled()
+        File.WriteAllText(PikFile, "Beach|Beach|||")
+        SaveSetting("Jalveto", "JHStatusCount", "SaveFileLocation", PikFile)
+        Dim Cancel As Action(Of Form) = Sub(Dialog) Dialog.Close()
+        Using Window = OpenMainWindow()
+            AddOptions(Window, "Park")
+
+            Assert.Equal({"Save As"}, Answered(AddressOf Window.mnuSave.PerformClick, Cancel))
+            Assert.Equal("Beach|Beach|||", File.ReadAllText(PikFile))
+            Answered(AddressOf Window.mnuLoad.PerformClick, Cancel)
+            Assert.Equal({"Park"}, Items(Window.lstOptions))
+        End Using
+    End Sub
+
 End Class

@@ -170,7 +170,7 @@ Pick_Option:
         For intCount = 0 To lstOptions.Items.Count - 1
 
             ' A duplicate is rejected before the option is added to either list or to PKOD.
-            If lstOptions.Items.Item(intCount) = txtOption.Text Then
+            If lstOptions.Items.Item(intCount) = Trim(txtOption.Text) Then
                 MsgBox("Option has already been added!", 16, "Error!")
                 lstOptions.SelectedItem = lstOptions.Items.Item(intCount)
                 Textbox_HighlightText(txtOption)
@@ -435,6 +435,8 @@ Pick_Option:
             End If
         Next
 
+        ' No record matches when no entry is selected, e.g. right after a weighted run.
+        If intCount > CInt(PickOption.PKO_DIAG.UBound) Then Exit Sub
         PickOption.PKOD(intCount).WDisplayName = PickOption.PKOD(intCount).Name & strTemp
         lstWOptions.Items.Clear()
 

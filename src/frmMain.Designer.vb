@@ -15,7 +15,7 @@ Partial Class frmMain
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents cmdNDecide As System.Windows.Forms.Button
-    Friend WithEvents txtWDecide As System.Windows.Forms.TextBox
+    Friend WithEvents txtNDecide As System.Windows.Forms.TextBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents lblCount As System.Windows.Forms.Label
     Friend WithEvents txtNTo As System.Windows.Forms.TextBox
@@ -102,7 +102,7 @@ Partial Class frmMain
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.Label4 = New System.Windows.Forms.Label
         Me.txtNTo = New System.Windows.Forms.TextBox
-        Me.txtWDecide = New System.Windows.Forms.TextBox
+        Me.txtNDecide = New System.Windows.Forms.TextBox
         Me.cmdNDecide = New System.Windows.Forms.Button
         Me.lblFrom = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
@@ -357,7 +357,7 @@ Partial Class frmMain
         '
         'tabNumber
         '
-        Me.tabNumber.Controls.AddRange(New System.Windows.Forms.Control() {Me.cmdNClear, Me.GroupBox1, Me.Label4, Me.txtNTo, Me.txtWDecide, Me.cmdNDecide, Me.lblFrom, Me.Label3, Me.txtNFrom})
+        Me.tabNumber.Controls.AddRange(New System.Windows.Forms.Control() {Me.cmdNClear, Me.GroupBox1, Me.Label4, Me.txtNTo, Me.txtNDecide, Me.cmdNDecide, Me.lblFrom, Me.Label3, Me.txtNFrom})
         Me.tabNumber.Location = New System.Drawing.Point(4, 22)
         Me.tabNumber.Name = "tabNumber"
         Me.tabNumber.Size = New System.Drawing.Size(392, 318)
@@ -401,20 +401,20 @@ Partial Class frmMain
         Me.txtNTo.Text = ""
         Me.txtNTo.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'txtWDecide
+        'txtNDecide
         '
-        Me.txtWDecide.BackColor = System.Drawing.Color.Black
-        Me.txtWDecide.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtWDecide.Enabled = False
-        Me.txtWDecide.Font = New System.Drawing.Font("Microsoft Sans Serif", 36.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtWDecide.ForeColor = System.Drawing.Color.White
-        Me.txtWDecide.Location = New System.Drawing.Point(48, 216)
-        Me.txtWDecide.Name = "txtWDecide"
-        Me.txtWDecide.ReadOnly = True
-        Me.txtWDecide.Size = New System.Drawing.Size(296, 62)
-        Me.txtWDecide.TabIndex = 22
-        Me.txtWDecide.Text = ""
-        Me.txtWDecide.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.txtNDecide.BackColor = System.Drawing.Color.Black
+        Me.txtNDecide.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtNDecide.Enabled = False
+        Me.txtNDecide.Font = New System.Drawing.Font("Microsoft Sans Serif", 36.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtNDecide.ForeColor = System.Drawing.Color.White
+        Me.txtNDecide.Location = New System.Drawing.Point(48, 216)
+        Me.txtNDecide.Name = "txtNDecide"
+        Me.txtNDecide.ReadOnly = True
+        Me.txtNDecide.Size = New System.Drawing.Size(296, 62)
+        Me.txtNDecide.TabIndex = 22
+        Me.txtNDecide.Text = ""
+        Me.txtNDecide.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'cmdNDecide
         '

@@ -800,7 +800,7 @@ Pick_Option:
             Exit Sub
         End If
 
-        txtWDecide.Text = CStr(RandomNumber(CDbl(txtNFrom.Text), CDbl(txtNTo.Text)))
+        txtNDecide.Text = CStr(RandomNumber(CDbl(txtNFrom.Text), CDbl(txtNTo.Text)))
         Beep()
 
     End Sub

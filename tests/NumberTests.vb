@@ -14,7 +14,7 @@ Public Class NumberTests
             Dim Shown As New HashSet(Of String)
             For Pick As Integer = 1 To 100
                 Window.cmdNDecide.PerformClick()
-                Shown.Add(Window.txtWDecide.Text)
+                Shown.Add(Window.txtNDecide.Text)
             Next
             ' Both ends are drawn.
             Assert.Equal({"1", "2"}, Shown.OrderBy(Function(n) n))
@@ -35,7 +35,7 @@ Public Class NumberTests
             Window.txtNTo.Text = [To]
 
             Assert.Equal({"Error!"}, Answered(AddressOf Window.cmdNDecide.PerformClick))
-            Assert.Equal("", Window.txtWDecide.Text)
+            Assert.Equal("", Window.txtNDecide.Text)
         End Using
     End Sub
 

@@ -606,7 +606,7 @@ Pick_Option:
 
     Private Sub tmrWDecide_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrWDecide.Tick
 
-        Dim intMaxPicks As Integer = RandomNumber(1, 10000)
+        Dim intDraw As Integer = RandomNumber(1, 10000)
         Dim intCount As Integer
         Dim NHOLD As Integer, intNewMax As Integer
 
@@ -614,7 +614,7 @@ Pick_Option:
 
             ' Option i wins when Range(i - 1) < draw <= Range(i). For a draw of 7500 with the
             ' totals 7500 and 10000, option 1 wins. A draw of 7501 goes to option 2.
-            If intMaxPicks > Range(intCount - 1) AndAlso intMaxPicks <= Range(intCount) Then
+            If intDraw > Range(intCount - 1) AndAlso intDraw <= Range(intCount) Then
                 OPTD(intCount).Selected = OPTD(intCount).Selected + 1
                 Exit For
 

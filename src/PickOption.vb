@@ -35,9 +35,9 @@ Module PickOption
     Public Sub LoadData(Optional ByVal BackupFile As Boolean = False)
         Counter.LoadData = Counter.LoadData + 1
         If Not BackupFile Then
-            PKO_DIAG.Buffer = CStr(CommonTasks.Read_DataTextFile(PKO_DIAG.File_01))
+            PKO_DIAG.Buffer = CommonTasks.Read_DataTextFile(PKO_DIAG.File_01)
         Else
-            PKO_DIAG.Buffer = CStr(CommonTasks.Read_DataTextFile(PKO_DIAG.FileBackup))
+            PKO_DIAG.Buffer = CommonTasks.Read_DataTextFile(PKO_DIAG.FileBackup)
         End If
         Dim FLDCount As Double = CommonTasks.Get_FieldCount(PKO_DIAG.Buffer)
         Dim PKOCount As Double

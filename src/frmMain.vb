@@ -1,7 +1,5 @@
 Option Explicit On 
 
-Imports Microsoft.VisualBasic
-
 Public Class frmMain
     Inherits System.Windows.Forms.Form
 
@@ -128,7 +126,7 @@ Pick_Option:
 
     End Sub
 
-    Private Function Disable_CommandButtons()
+    Private Sub Disable_CommandButtons()
 
         cmdDecide.Enabled = False
         cmdWDecide.Enabled = False
@@ -140,8 +138,8 @@ Pick_Option:
         mnuHelp.Enabled = False
         txtOption.Enabled = False
 
-    End Function
-    Private Function Enable_CommandButtons()
+    End Sub
+    Private Sub Enable_CommandButtons()
 
         cmdDecide.Enabled = True
         cmdWDecide.Enabled = True
@@ -153,7 +151,7 @@ Pick_Option:
         mnuHelp.Enabled = True
         txtOption.Enabled = True
 
-    End Function
+    End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
 
@@ -314,7 +312,7 @@ Pick_Option:
 
     Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
 
-        Const YES As Boolean = True, NO As Boolean = False
+        Const NO As Boolean = False
 
         SaveFileDialog.FileName = GetSetting("Jalveto", "JHStatusCount", "SaveFileLocation", "")
         If SaveFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
@@ -578,7 +576,6 @@ Pick_Option:
         ' option. ReDim without Preserve also resets every Selected count to zero.
         ReDim Range(CInt(PickOption.PKO_DIAG.UBound))
         ReDim OPTD(CInt(PickOption.PKO_DIAG.UBound))
-        Dim ValArray(OPT_DIAG_UBound) As Integer
         Range(ZERO) = 0
 
         For intCount = 1 To CInt(PickOption.PKO_DIAG.UBound)
@@ -815,7 +812,7 @@ Pick_Option:
 
     Private Sub cmdFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        Const YES As Boolean = True, NO As Boolean = False
+        Const NO As Boolean = False
 
         SaveFileDialog.FileName = GetSetting("Jalveto", "JHStatusCount", "SaveTextFileLocation", "")
         Call SaveFileDialog.ShowDialog()

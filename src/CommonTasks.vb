@@ -1,8 +1,6 @@
 Option Strict On
 Option Explicit On
 
-Imports System.IO
-
 ''' <summary>
 ''' Shared helpers for files, text boxes, list boxes and random numbers.
 ''' </summary>

@@ -1,5 +1,3 @@
-Imports System.Linq
-
 ''' <summary>
 ''' Jobs 2 to 5: the Equally tab's Add, Delete, Delete All, DECIDE, Clear and Options.
 ''' </summary>

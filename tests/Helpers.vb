@@ -1,5 +1,3 @@
-Imports System.Linq
-
 ''' <summary>
 ''' Drives the program as a user does: its dialogs are answered from a timer that their own modal loop
 ''' runs, so no test waits on one.

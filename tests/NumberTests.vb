@@ -1,5 +1,3 @@
-Imports System.Linq
-
 ''' <summary>
 ''' Job 9: the Number tab.
 ''' </summary>

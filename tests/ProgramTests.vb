@@ -1,5 +1,3 @@
-Imports System.Linq
-
 ''' <summary>
 ''' Jobs 1 and 12: Main's start and exit, and the About box.
 ''' </summary>

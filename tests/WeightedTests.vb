@@ -1,5 +1,3 @@
-Imports System.Linq
-
 ''' <summary>
 ''' Jobs 6 to 8: the Weighted tab's Save, Clear, Clear All, DECIDE and Options.
 ''' </summary>

@@ -28,7 +28,7 @@ Module PickOption
         Public Name, WDisplayName As String
         Public IndCount, Percentage As String
     End Structure
-    Public PKOD(99) As PickOptionData
+    Public PKOD(CInt(PickOptionDiagnostics.UBoundMax)) As PickOptionData
     Public BackupType As Integer
     Public Sub InitializeData(ByVal NewRecord As Boolean, Optional ByVal Index As Integer = 0)
     End Sub
@@ -66,11 +66,11 @@ Module PickOption
                     PKOD(CInt(PKO_DIAG.UBound)).WDisplayName = PKO(CInt(Fld))
                 Case 3
                     PKOD(CInt(PKO_DIAG.UBound)).IndCount = PKO(CInt(Fld))
-                Case 4
+                Case PickOptionDiagnostics.LastDataField
                     PKOD(CInt(PKO_DIAG.UBound)).Percentage = PKO(CInt(Fld))
                 ' The filler field is read but not stored. It resets the cycle so the next field
                 ' is a Name.
-                Case 5
+                Case PickOptionDiagnostics.LastFillerField
                     PKOCount = 0
             End Select
         Next
@@ -98,7 +98,7 @@ Module PickOption
             PKO_DIAG.Buffer = PKO_DIAG.Buffer & PKOD(X).Percentage
             ' This runs once and adds the filler field's delimiter, keeping five fields per record
             ' to match LoadData.
-            For FilIndx = 5 To 5
+            For FilIndx = PickOptionDiagnostics.LastFillerField To PickOptionDiagnostics.LastFillerField
                 PKO_DIAG.Buffer = PKO_DIAG.Buffer & "|"
             Next
             ' Records are joined with an extra "|". For example, two records save as

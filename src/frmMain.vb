@@ -169,7 +169,7 @@ Pick_Option:
 
             ' A duplicate is rejected before the option is added to either list or to PKOD.
             If lstOptions.Items.Item(intCount) = Trim(txtOption.Text) Then
-                MsgBox("Option has already been added!", 16, "Error!")
+                MsgBox("Option has already been added!", MsgBoxStyle.Critical, "Error!")
                 lstOptions.SelectedItem = lstOptions.Items.Item(intCount)
                 Textbox_HighlightText(txtOption)
                 Exit Sub
@@ -324,7 +324,7 @@ Pick_Option:
         ' The chosen path is stored under the same key that Load and Save use as their starting
         ' file name.
         SaveSetting("Jalveto", "JHStatusCount", "SaveFileLocation", SaveFileDialog.FileName)
-        MsgBox("JaPicker file was saved!", 48, "Saved")
+        MsgBox("JaPicker file was saved!", MsgBoxStyle.Exclamation, "Saved")
 
     End Sub
 
@@ -402,7 +402,7 @@ Pick_Option:
         If Textbox_IsEmpty(txtWPct) <> True Then
 
             If IsNumeric(txtWPct.Text) = False Then
-                MsgBox("Percentage/Probability must be numeric!", 16, "Error!")
+                MsgBox("Percentage/Probability must be numeric!", MsgBoxStyle.Critical, "Error!")
                 Textbox_HighlightText(txtWPct)
                 Exit Sub
             End If
@@ -414,7 +414,7 @@ Pick_Option:
         If Textbox_IsEmpty(txtWCount) <> True Then
 
             If IsNumeric(txtWCount.Text) = False Then
-                MsgBox("Individuals/Count must be numeric!", 16, "Error!")
+                MsgBox("Individuals/Count must be numeric!", MsgBoxStyle.Critical, "Error!")
                 Textbox_HighlightText(txtWCount)
                 Exit Sub
             End If
@@ -513,14 +513,14 @@ Pick_Option:
 
         'CHECK FOR ONLY ONE RECORD
         If lstWOptions.Items.Count = 1 Then
-            MsgBox("No need to decide on a choice when there is none!", 64, "No Options")
+            MsgBox("No need to decide on a choice when there is none!", MsgBoxStyle.Information, "No Options")
             Exit Sub
         End If
 
         'Data screening
         If bolPct = YES And bolInd = YES Then
 
-            MsgBox("Please either choose all percentage or individual counts!", 16, "Error!")
+            MsgBox("Please either choose all percentage or individual counts!", MsgBoxStyle.Critical, "Error!")
             Exit Sub
 
         ElseIf bolPct = NO And bolInd = NO Then
@@ -532,7 +532,7 @@ Pick_Option:
                 Call cmdDecide_Click(sender, e)
                 Exit Sub
             Else
-                MsgBox("Please either choose all percentage or individual counts!", 16, "Error!")
+                MsgBox("Please either choose all percentage or individual counts!", MsgBoxStyle.Critical, "Error!")
                 Exit Sub
             End If
 
@@ -550,7 +550,7 @@ Pick_Option:
             Next
 
             If TotalPct <> 100 Then
-                MsgBox("In order to calculate properly each option must total 100%!", 16, "Error!")
+                MsgBox("In order to calculate properly each option must total 100%!", MsgBoxStyle.Critical, "Error!")
                 Exit Sub
             End If
 
@@ -737,7 +737,7 @@ Pick_Option:
             "Contact http://software.jalveto.example/feedback.asp for any suggestions, questions, or comments." & rsvNL(2) & _
             "Developed using Visual Basic.NET" & rsvNL(2) & _
             "Freeware-Software" & rsvNL(2) & _
-            "Find more fine programs at http://software.jalveto.example", 64, "About JaPicker")
+            "Find more fine programs at http://software.jalveto.example", MsgBoxStyle.Information, "About JaPicker")
 
     End Sub
 
@@ -745,7 +745,7 @@ Pick_Option:
 
         ReDim OPTD(CInt(PickOption.PKO_DIAG.UBound))
         ' This resets PKOD to slots 0 to 99. UBound = 0 below marks the list as empty.
-        ReDim PickOption.PKOD(99)
+        ReDim PickOption.PKOD(CInt(PickOptionDiagnostics.UBoundMax))
 
         lstOptions.Items.Clear()
         lstWOptions.Items.Clear()
@@ -779,20 +779,20 @@ Pick_Option:
     Private Sub cmdNDecide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNDecide.Click
 
         If IsNumeric(txtNFrom.Text) = False Then
-            MsgBox("This field must be numeric!", 16, "Error!")
+            MsgBox("This field must be numeric!", MsgBoxStyle.Critical, "Error!")
             Textbox_HighlightText(txtNFrom)
             Exit Sub
         End If
 
         If IsNumeric(txtNTo.Text) = False Then
-            MsgBox("This field must be numeric!", 16, "Error!")
+            MsgBox("This field must be numeric!", MsgBoxStyle.Critical, "Error!")
             Textbox_HighlightText(txtNTo)
             Exit Sub
         End If
 
         ' From must be strictly less than To. Equal values are rejected.
         If CDbl(txtNFrom.Text) >= CDbl(txtNTo.Text) Then
-            MsgBox("From field must be less than the To field!", 16, "Error!")
+            MsgBox("From field must be less than the To field!", MsgBoxStyle.Critical, "Error!")
             Textbox_HighlightText(txtNFrom)
             Exit Sub
         End If
@@ -822,7 +822,7 @@ Pick_Option:
         PickOption.SaveData(NO)
 
         SaveSetting("Jalveto", "JHStatusCount", "SaveFileLocation", SaveFileDialog.FileName)
-        MsgBox("JaPicker file was saved!", 48, "Saved")
+        MsgBox("JaPicker file was saved!", MsgBoxStyle.Exclamation, "Saved")
 
     End Sub
 

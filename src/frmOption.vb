@@ -26,7 +26,7 @@ Public Class frmOption
 
         ' frmMain reads the value back with CInt into a timer's interval.
         If Not Integer.TryParse(txtInterval.Text, intValue) OrElse intValue < 1 Then
-            MsgBox("Interval must be a whole number of milliseconds, 1 or more!", 16, "Error!")
+            MsgBox("Interval must be a whole number of milliseconds, 1 or more!", MsgBoxStyle.Critical, "Error!")
             Textbox_HighlightText(txtInterval)
             Exit Sub
         End If

@@ -28,13 +28,13 @@ Public Class frmWOption
 
         ' frmMain reads both values back with CInt: a timer's interval and a count of draws.
         If Not Integer.TryParse(txtInterval.Text, intInterval) OrElse intInterval < 1 Then
-            MsgBox("Interval must be a whole number of milliseconds, 1 or more!", 16, "Error!")
+            MsgBox("Interval must be a whole number of milliseconds, 1 or more!", MsgBoxStyle.Critical, "Error!")
             Textbox_HighlightText(txtInterval)
             Exit Sub
         End If
 
         If Not Integer.TryParse(txtDecisionCount.Text, intDecisionCount) OrElse intDecisionCount < 1 Then
-            MsgBox("Number of decisions must be a whole number, 1 or more!", 16, "Error!")
+            MsgBox("Number of decisions must be a whole number, 1 or more!", MsgBoxStyle.Critical, "Error!")
             Textbox_HighlightText(txtDecisionCount)
             Exit Sub
         End If

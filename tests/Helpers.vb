@@ -37,7 +37,7 @@ Friend Module Helpers
     Public Function OpenMainWindow() As frmMain
         PickOption.PKO_DIAG = New PickOption.PickOptionDiagnostics()
         PickOption.Counter = New PickOption.PickOptionCounter()
-        ReDim PickOption.PKOD(99)
+        ReDim PickOption.PKOD(CInt(PickOption.PickOptionDiagnostics.UBoundMax))
         Dim Window As New frmMain
         Window.Show()
         Return Window

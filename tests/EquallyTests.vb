@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 2 to 5: the Equally tab's Add, Delete, Delete All, DECIDE, Clear and Options.
+''' The Equally tab's Add, Delete, Delete All, DECIDE, Clear and Options.
 ''' </summary>
 Public Class EquallyTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 10: File > Save Options and Load Options, and the .pik layout they rest on.
+''' File > Save Options and Load Options, and the .pik layout they rest on.
 ''' </summary>
 Public Class FileTests
     Implements IDisposable

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 9: the Number tab.
+''' The Number tab.
 ''' </summary>
 Public Class NumberTests
 

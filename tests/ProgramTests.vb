@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 1 and 12: Main's start and exit, and the About box.
+''' Main's start and exit, and the About box.
 ''' </summary>
 Public Class ProgramTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 6 to 8: the Weighted tab's Save, Clear, Clear All, DECIDE and Options.
+''' The Weighted tab's Save, Clear, Clear All, DECIDE and Options.
 ''' </summary>
 Public Class WeightedTests
 
